@@ -265,7 +265,7 @@ Public Class Form2
 
         istr = ""
         Dim pattern As String = "\d+(?:[.,]\d+)*"
-        Dim sumnum As Integer
+        Dim sumnum As Single
 
         For row As Integer = startrow To endrow
             For col As Integer = startcol To endcol

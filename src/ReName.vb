@@ -83,6 +83,7 @@ Public Class ReName
         If result = DialogResult.OK Then
             '清空列表，再添加内容
             L_file.Items.Clear()
+            Flag = True
             ' The list was cleared just above, so picking files replaces the earlier set rather
             ' than adding to it.
             For Each filename As String In OpenFile.FileNames
@@ -118,6 +119,7 @@ Public Class ReName
         If result = DialogResult.OK Then
             '清空列表，再添加内容
             L_file.Items.Clear()
+            Flag = True
             fn = FBD_file.SelectedPath
             '选择实现（所有文件夹和子文件夹）
             For Each s As String In Directory.GetFiles(fn, "*.*", SearchOption.AllDirectories)
@@ -536,9 +538,9 @@ Public Class ReName
             End Try
         Next
         MessageBox.Show("文件重命名已完成，成功" & successf & "个，失败" & faile & "个！", title, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ' From here on, every editing button refuses to run. Column 0 and column 3 still hold the
-        ' names and paths from before the rename, so further previews would point at files that
-        ' may no longer exist.
+        ' From here on, every editing button refuses to run until the files or folder are loaded
+        ' again. Column 0 and column 3 still hold the names and paths from before the rename, so
+        ' further previews would point at files that may no longer exist.
         Flag = False
 
     End Sub
