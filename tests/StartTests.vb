@@ -13,6 +13,15 @@ Public Class StartTests
         End Function
     End Class
 
+    ''' <summary>
+    ''' 工具栏上每个按钮和下拉菜单项的图片都已载入。
+    ''' </summary>
+    Private Shared Sub AssertImages(toolbar As ToolStrip)
+        Dim items As IEnumerable(Of ToolStripItem) = toolbar.Items.Cast(Of ToolStripItem)().Where(Function(item) TypeOf item IsNot ToolStripSeparator)
+        items = items.Concat(items.OfType(Of ToolStripDropDownButton)().SelectMany(Function(button) button.DropDownItems.Cast(Of ToolStripItem)()))
+        Assert.All(items, Sub(item) Assert.NotNull(item.Image))
+    End Sub
+
     <Fact>
     Sub NoArgumentOpensForm2WithItsImages()
         Ui.Run(Sub()
@@ -20,8 +29,7 @@ Public Class StartTests
                    form.Show()
                    Assert.Same(Global.Excel读写.My.MyProject.Forms.Form2, form)
                    Assert.Equal(6, form.ImgList_menu.Images.Count)
-                   Assert.NotNull(form.btn_open.Image)
-                   Assert.NotNull(form.btn_checkrq.Image)
+                   AssertImages(form.Tool_menu)
                End Sub)
     End Sub
 
@@ -32,7 +40,7 @@ Public Class StartTests
                    form.Show()
                    Assert.Same(Global.Excel读写.My.MyProject.Forms.ReName, form)
                    Assert.Equal(2, form.ImageList1.Images.Count)
-                   Assert.NotNull(form.btn_addfile.Image)
+                   AssertImages(form.tool1)
                    Assert.NotNull(form.btn_th.Image)
                End Sub)
     End Sub

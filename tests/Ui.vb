@@ -66,7 +66,7 @@ Friend Module Ui
                     End If
                 End Sub
             timer.Start()
-            CallByName(item, "PerformClick", CallType.Method)
+            item.PerformClick()
         End Using
         Assert.Empty(pending)
         Return notices
