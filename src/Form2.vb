@@ -16,10 +16,11 @@ Public Class Form2
 
     Private Sub btn_open_Click(sender As Object, e As EventArgs) Handles btn_open.Click
         Dim ImportPath As String
-        OFD_Excel.ShowDialog()
+        If OFD_Excel.ShowDialog() <> DialogResult.OK Then OFD_Excel.FileName = ""
         ImportPath = OFD_Excel.FileName
-        ' An empty FileName, as left when no file has been picked, fails this length check. Any
-        ' path shorter than five characters is also treated as no selection.
+        ' An empty FileName, as left when no file has been picked or the dialog was cancelled,
+        ' fails this length check. Any path shorter than five characters is also treated as no
+        ' selection.
         If ImportPath.Length < 5 Then
             MessageBox.Show("请先选择一个需要提取数字的表格", title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -144,8 +145,8 @@ Public Class Form2
         Dim DateLen As Integer = 0
 
         ' The year is four digits starting with 1 or 2, followed by a 1–2 digit month and a 1–2
-        ' digit day. An optional '-', ',' or '.' may sit between the parts. A match of exactly
-        ' eight characters can only be the unseparated form YYYYMMDD.
+        ' digit day. An optional '-', ',' or '.' may sit between the parts. A match of eight digits
+        ' is the unseparated form YYYYMMDD.
         Dim pattern As String = "[1-2]{1}\d{3}[-,.]?\d{1,2}[-,.]?\d{1,2}"
 
         For row As Integer = startrow To endrow
@@ -164,8 +165,8 @@ Public Class Form2
                         DateLen = Len(OutDate)
                         ' Only the eight-digit form is reshaped to YYYY-MM-DD. If it is not a
                         ' valid date, CheckDate8 returns "" and the cell is emptied. Matches with
-                        ' separators are written exactly as found.
-                        If DateLen = 8 Then
+                        ' separators, eight characters long or not, are written exactly as found.
+                        If DateLen = 8 AndAlso OutDate Like "########" Then
                             OutDate = CheckDate8(OutDate)
                         End If
                         ws(row, col) = OutDate
@@ -265,7 +266,7 @@ Public Class Form2
 
         istr = ""
         Dim pattern As String = "\d+(?:[.,]\d+)*"
-        Dim sumnum As Single
+        Dim sumnum As Double
 
         For row As Integer = startrow To endrow
             For col As Integer = startcol To endcol
@@ -278,7 +279,7 @@ Public Class Form2
                     ' no digits keeps its text and stays yellow.
                     sumnum = 0
                     For Each s As Match In Regex.Matches(istr, pattern)
-                        sumnum += CSng(s.Groups(0).ToString())
+                        sumnum += CDbl(s.Groups(0).ToString())
                         ws(row, col) = sumnum
                         ws.Cells(row, col).Style.BackColor = System.Drawing.Color.YellowGreen
                     Next
@@ -452,7 +453,7 @@ Public Class Form2
     End Sub
 
     Private Sub btn_zhongwei_Click(sender As Object, e As EventArgs) Handles btn_zhongwei.Click
-        Dim regex As String = "[\u4e00-\u9fa5]{0,}"
+        Dim regex As String = "[\u4e00-\u9fa5]+"
         RegexStr(regex)
     End Sub
 
@@ -462,7 +463,7 @@ Public Class Form2
     End Sub
 
     Private Sub btn_zwhsz_Click(sender As Object, e As EventArgs) Handles btn_zwhsz.Click
-        Dim regex As String = "[\u4e00-\u9fa50-9]{0,}"
+        Dim regex As String = "[\u4e00-\u9fa50-9]+"
         RegexStr(regex)
     End Sub
 

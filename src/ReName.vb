@@ -559,11 +559,12 @@ Public Class ReName
 
         End If
 
+        s_word = ""
         Dim inp As New FrmInputDialog()
         inp.ShowDialog()
 
-        ' The prefix is taken from s_word after the dialog closes. An empty value cancels without
-        ' changing any row.
+        ' The prefix is taken from s_word after the dialog closes. An empty value, as left when the
+        ' dialog is closed without 确定, cancels without changing any row.
         head = s_word
         If head.Length < 1 Then
 
@@ -617,11 +618,12 @@ Public Class ReName
 
         End If
 
+        s_word = ""
         Dim inp As New FrmInputDialog()
         inp.ShowDialog()
 
-        ' The suffix is taken from s_word after the dialog closes. An empty value cancels without
-        ' changing any row.
+        ' The suffix is taken from s_word after the dialog closes. An empty value, as left when the
+        ' dialog is closed without 确定, cancels without changing any row.
         head = s_word
         If head.Length < 1 Then
 

@@ -59,6 +59,10 @@ Public Class Form2Tests
                    Assert.Empty(Ui.Click(form.btn_open, Ui.TypeFileName(file)))
                    Assert.Equal("名称", Grid(form)(0, 0).Value)
                    Assert.Equal(12.5, Grid(form)(1, 0).Value)
+                   ' 再次打开时取消，不重新载入，改过的单元格还在。
+                   Grid(form)(0, 0).Value = "改过"
+                   Assert.Equal({"请先选择一个需要提取数字的表格"}, Ui.Click(form.btn_open))
+                   Assert.Equal("改过", Grid(form)(0, 0).Value)
                End Sub)
     End Sub
 
@@ -127,10 +131,11 @@ Public Class Form2Tests
     <Fact>
     Sub SumAddsDecimalsWithoutRounding()
         Ui.Run(Sub()
-                   Dim form As Form2 = Selected("1.2和2.2", "a3b4")
+                   Dim form As Form2 = Selected("1.2和2.2", "a3b4", "生于20200105")
                    Ui.Click(form.btn_numcount)
-                   AssertCell(form, 0, 3.4F, Color.YellowGreen)
-                   AssertCell(form, 1, 7.0F, Color.YellowGreen)
+                   AssertCell(form, 0, 1.2 + 2.2, Color.YellowGreen)
+                   AssertCell(form, 1, 7.0, Color.YellowGreen)
+                   AssertCell(form, 2, 20200105.0, Color.YellowGreen)
                End Sub)
     End Sub
 
@@ -172,10 +177,11 @@ Public Class Form2Tests
     <Fact>
     Sub ExtractDateReshapesEightDigitDates()
         Ui.Run(Sub()
-                   Dim form As Form2 = Selected("生于20200105", "无日期")
+                   Dim form As Form2 = Selected("生于20200105", "无日期", "生于2020-1-5")
                    Ui.Click(form.btn_trq)
                    AssertCell(form, 0, #1/5/2020#, Color.YellowGreen)
                    AssertCell(form, 1, "无日期", Color.Yellow)
+                   AssertCell(form, 2, #1/5/2020#, Color.YellowGreen)
                End Sub)
     End Sub
 

@@ -120,6 +120,9 @@ Public Class ReNameTests
                    Ui.Click(form.btn_xh3, Input("新"))
                    Ui.Click(form.btn_xh4, Input("旧"))
                    Assert.Equal("新a旧", Preview(form))
+                   ' 关闭输入框（取消）不再用上一次的文字。
+                   Ui.Click(form.btn_xh3)
+                   Assert.Equal("新a旧", Preview(form))
                End Sub)
     End Sub
 
