@@ -13,11 +13,14 @@ Public Class Form2Tests
         Return form.Reo_excel.Controls.OfType(Of DataGridView)().Single()
     End Function
 
-    ''' <summary>
-    ''' 在 A 列从第一行起填入 values，并像用户一样选中这些单元格。
-    ''' </summary>
     Private Shared Function Selected(ParamArray values() As Object) As Form2
-        Dim form As Form2 = Fresh()
+        Return SelectedIn(Fresh(), values)
+    End Function
+
+    ''' <summary>
+    ''' 在 form 的 A 列从第一行起填入 values，并像用户一样只选中这些单元格。
+    ''' </summary>
+    Private Shared Function SelectedIn(form As Form2, ParamArray values() As Object) As Form2
         Grid(form).ClearSelection()
         For row As Integer = 0 To values.Length - 1
             Grid(form)(0, row).Value = values(row)
@@ -144,11 +147,7 @@ Public Class Form2Tests
         Ui.Run(Sub()
                    Dim form As Form2 = Fresh()
                    For Each pair In {(form.btn_yingwei, "ab"), (form.btn_zhongwei, "中文"), (form.btn_ywhsz, "ab12"), (form.btn_zwhsz, "12中文"), (form.btn_zywsz, "ab12中文")}
-                       Grid(form).ClearSelection()
-                       Grid(form)(0, 0).Value = "ab12中文!"
-                       Grid(form)(0, 1).Value = "!?"
-                       Grid(form)(0, 0).Selected = True
-                       Grid(form)(0, 1).Selected = True
+                       SelectedIn(form, "ab12中文!", "!?")
                        Ui.Click(pair.Item1)
                        AssertCell(form, 0, pair.Item2, Color.YellowGreen)
                        Assert.Equal("", Grid(form)(0, 1).Value)
