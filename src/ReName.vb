@@ -44,14 +44,12 @@ Public Class ReName
         ' Joins every match of reg in mes, in order, and drops everything else. For example,
         ' "[A-Za-z]+" on "ab12cd" gives "abcd". If nothing matches, the result is "". The next
         ' rule then starts again from the original name, and rename skips that row.
-        Dim sqwjk As String = ""
-        Dim sqwjks As String = ""
+        Dim joined As String = ""
         Dim matchs As MatchCollection = Regex.Matches(mes, reg)
         For Each match As Match In matchs
-            sqwjks += match.Groups(0).ToString
+            joined += match.Groups(0).ToString
         Next
-        sqwjk = sqwjks
-        Return sqwjk '返回拼接后的匹配内容
+        Return joined '返回拼接后的匹配内容
     End Function
 
     Public Sub New()
