@@ -765,7 +765,7 @@ Public Class ReName
 
         End If
         ' Cleared before the dialog so that values from an earlier use cannot carry over. If
-        ' either field is left empty, the method returns at 1168.
+        ' either field is left empty, the method returns right after the dialog.
         s_newext = ""
         s_oldext = ""
 
@@ -798,7 +798,7 @@ Public Class ReName
             replaceext = item.SubItems(2).Text '获取原始文件后缀
             ' Contains is a case-sensitive substring test. For example, old "jp" matches ".jpeg"
             ' and ".jpg", and the whole column is replaced. The new value is joined to the name
-            ' as-is at 935, so it needs its own leading dot.
+            ' as-is in btn_rename_Click, so it needs its own leading dot.
             If replaceext.Contains(s_oldext) Then
 
                 item.SubItems(2).Text = s_newext '后缀发生了改变
